@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -19,6 +20,22 @@ Public Class Form1Testes
         Using formulario = Assert.IsType(Of Form1)(New Aplicacao().FormularioPrincipal())
             Assert.NotNull(formulario.btnImportar.Image)
             Assert.NotNull(formulario.btnLocalizar.Image)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportarMostraAPlanilhaNomeadaNaGrade()
+        Using formulario As New Form1()
+            formulario.Show()
+            formulario.txtCaminhoArquivoExcel.Text = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Planilhas.xls")
+            formulario.txtNomePlanilhaExcel.Text = "IDH"
+            formulario.btnImportar.PerformClick()
+
+            Dim tabela = Assert.IsType(Of DataTable)(formulario.dgvDados.DataSource)
+            Assert.Equal("tabelaExcel", tabela.TableName)
+            Assert.Equal({"Pais", "IDH"}, tabela.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
+            Assert.Equal(3, tabela.Rows.Count)
+            Assert.Equal({"Chile", 0.86}, tabela.Rows(2).ItemArray)
         End Using
     End Sub
 End Class
