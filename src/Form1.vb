@@ -70,10 +70,10 @@ Public Class Form1
 
         If d = Windows.Forms.DialogResult.OK Then
 
-            ' Mostra o caminho de todos os arquivos selecionados
+            ' Põe na caixa o caminho do arquivo selecionado, no lugar do texto que havia
             For Each arquivo In ofd1.FileNames
 
-                txtCaminhoArquivoExcel.Text &= arquivo & vbCrLf
+                txtCaminhoArquivoExcel.Text = arquivo
                 Try
                 Catch exc As System.Security.SecurityException
 

@@ -38,4 +38,22 @@ Public Class Form1Testes
             Assert.Equal({"Chile", 0.86}, tabela.Rows(2).ItemArray)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LocalizarPoeOCaminhoEscolhidoNaCaixa()
+        Dim caminho As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Planilhas.xls")
+        Using formulario As New Form1(), relogio As New System.Windows.Forms.Timer With {.Interval = 500}
+            formulario.Show()
+            formulario.ofd1.FileName = caminho
+            ' O diálogo é modal: o relógio o responde com o botão de aceitar.
+            AddHandler relogio.Tick, Sub()
+                                         relogio.Stop()
+                                         Application.OpenForms(Application.OpenForms.Count - 1).AcceptButton.PerformClick()
+                                     End Sub
+            relogio.Start()
+            formulario.btnLocalizar.PerformClick()
+
+            Assert.Equal(caminho, formulario.txtCaminhoArquivoExcel.Text)
+        End Using
+    End Sub
 End Class
