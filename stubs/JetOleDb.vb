@@ -75,9 +75,7 @@ Namespace Global.System.Data.OleDb
                 Loop
                 Do While leitor.Read()
                     Dim valores(leitor.FieldCount - 1) As Object
-                    For i As Integer = 0 To valores.Length - 1
-                        valores(i) = leitor.GetValue(i)
-                    Next
+                    leitor.GetValues(valores)
                     If tabela.Columns.Count = 0 Then
                         For i As Integer = 0 To valores.Length - 1
                             tabela.Columns.Add(If(comCabecalho, CStr(valores(i)), "F" & (i + 1)), GetType(Object))
