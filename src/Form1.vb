@@ -52,7 +52,6 @@ Public Class Form1
 
     Private Sub btnLocalizar_Click(sender As Object, e As EventArgs) Handles btnLocalizar.Click
         Dim arquivo As String
-        Dim d As DialogResult
 
         ofd1.Multiselect = True
         ofd1.Title = "Selecionar Arquivos"
@@ -66,9 +65,7 @@ Public Class Form1
         ofd1.ReadOnlyChecked = True
         ofd1.ShowReadOnly = True
 
-        d = ofd1.ShowDialog
-
-        If d = Windows.Forms.DialogResult.OK Then
+        If ofd1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             ' Põe na caixa o caminho do arquivo selecionado, no lugar do texto que havia
             For Each arquivo In ofd1.FileNames
