@@ -19,7 +19,7 @@ Public Class Form1
         ' The OLE DB Excel provider names a whole worksheet as a table called "Name$", so the
         ' sheet name typed by the user gets the "$" suffix.
         Dim nomePlanilha As String = txtNomePlanilhaExcel.Text + "$"
-        Dim dtbExcel As DataSet
+        Dim dsExcel As DataSet
 
         Dim adapExcel As OleDbDataAdapter
         Dim conExcel As OleDbConnection = Nothing
@@ -35,12 +35,12 @@ Public Class Form1
             ' Any "]" is removed so the sheet name cannot close the bracketed table name early.
             adapExcel = New OleDbDataAdapter("Select * from [" + nomePlanilha.Replace("]", "") + "]", conExcel)
             adapExcel.TableMappings.Add("Table", "tabelaExcel")
-            dtbExcel = New DataSet()
-            adapExcel.Fill(dtbExcel)
+            dsExcel = New DataSet()
+            adapExcel.Fill(dsExcel)
 
             ' The first table is taken by index, so the "tabelaExcel" mapping name is not needed
             ' here.
-            dgvDados.DataSource = dtbExcel.Tables(0)
+            dgvDados.DataSource = dsExcel.Tables(0)
 
         Catch ex As Exception
             ' ex.ToString shows the exception type, message and stack trace.
